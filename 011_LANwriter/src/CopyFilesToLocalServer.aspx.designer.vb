@@ -1,0 +1,5 @@
+Option Explicit On 
+Option Strict On
+
+Partial Public Class CopyFilesToLocalServer
+End Class

@@ -1,0 +1,18 @@
+Imports System.Web.UI
+
+'file added to detect browser types 
+
+Public Class DetectBrowser
+    Inherits System.Web.UI.Page
+
+#Region " Web Form Designer Generated Code "
+
+    Protected WithEvents browser_vendor As System.Web.UI.HtmlControls.HtmlGenericControl
+    Protected WithEvents label_uploads_folder_path As System.Web.UI.HtmlControls.HtmlGenericControl
+
+#End Region
+    ''' <summary>
+    ''' Declared with no type, so it is Object; Option Strict On in this file would reject it.
+    ''' </summary>
+    Private BrowserFolderName
+End Class

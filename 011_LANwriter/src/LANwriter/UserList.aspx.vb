@@ -1,0 +1,6 @@
+Namespace LANwriter
+Partial Public Class UserList
+    Inherits System.Web.UI.Page
+
+End Class
+End Namespace

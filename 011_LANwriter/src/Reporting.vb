@@ -1,0 +1,4 @@
+Public Partial Class Reporting
+    Inherits System.Web.UI.Page
+
+End Class

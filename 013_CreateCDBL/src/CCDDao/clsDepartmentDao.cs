@@ -1,0 +1,12 @@
+using CreateCD_BL.CCDBase;
+using System.Windows.Forms;
+
+namespace CreateCD_BL.CCDDao
+{
+    /// <summary>
+    /// Empty class; it holds no department data access yet.
+    /// </summary>
+    public class clsDepartmentDao
+    {
+    }
+}

@@ -1,0 +1,13 @@
+using CreateCD_BL.CCDBase;
+using System.Windows.Forms;
+
+namespace CreateCD_BL.CCDDao
+{
+    /// <summary>
+    /// Empty class; it holds no history data access yet.
+    /// </summary>
+    public class clsHistoryDao
+    {
+
+    }
+}

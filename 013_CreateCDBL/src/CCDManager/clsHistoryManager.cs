@@ -1,0 +1,13 @@
+using CreateCD_BL.CCDBase;
+using CreateCD_BL.CCDDao;
+using System.Windows.Forms;
+
+namespace CreateCD_BL.CCDManager
+{
+    /// <summary>
+    /// Empty class; it holds no history logic yet.
+    /// </summary>
+    public class clsHistoryManager
+    {
+    }
+}
