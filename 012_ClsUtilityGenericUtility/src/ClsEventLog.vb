@@ -26,6 +26,7 @@ Public NotInheritable Class ClsEventLog
                 EventLog.CreateEventSource(appName, logName)
             End If
 
+            objEventLog.Log = logName
             objEventLog.Source = appName
             objEventLog.WriteEntry(entry, eventType)
             Return True
