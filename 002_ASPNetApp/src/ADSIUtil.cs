@@ -477,6 +477,34 @@ namespace ASPNet_App
 		public ADSIUser FindUserByName(string strName)
 		{
 			ADSIUser obADSIUser = null;
+			if(m_strRoot==null || m_strRoot.Length==0)
+			{
+				m_strErrors+="Root Node not initializes";
+				return obADSIUser;
+			}
+
+			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
+			search.Filter = "(samaccountname="+EscapeFilterValue(strName)+")";
+			try
+			{
+				SearchResult result = search.FindOne();
+				if(result!=null)
+				{
+					obADSIUser = new ADSIUser();
+					if (obADSIUser.Initialize(result.Properties)==false)
+					{
+						m_strErrors+="\n";
+						m_strErrors+="Failed to initialize the ADSI object";
+						obADSIUser = null;
+					}
+				}
+			}
+			catch(Exception e)
+			{
+				m_strErrors+="\n";
+				m_strErrors+=e.Message;
+			}
+			search.Dispose();
 			return obADSIUser;
 		}
 
