@@ -8,7 +8,7 @@ Namespace BurnCollision
 ''' <summary>
 ''' Receives StarBurn name-collision callbacks while reusing all burn state from clsBurner.
 ''' </summary>
-Class CollisionBurner
+MustInherit Class CollisionBurner
     Inherits clsBurner
     Implements IStarBurnCollisionCallBack
     Private CollisionSolution As SBX_NAME_COLLISION_SOLUTION

@@ -32,7 +32,7 @@ End Interface
 ''' callers parse them before doing arithmetic. COM setup and teardown are left to InitialiseCOM and
 ''' DisposeCOM in subclasses.
 ''' </summary>
-Public Class clsBurner
+Public MustInherit Class clsBurner
     Inherits clsCOM
 
 #Region " Declarations "

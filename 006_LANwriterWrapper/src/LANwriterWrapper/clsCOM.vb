@@ -68,6 +68,16 @@ Public MustInherit Class clsCOM
     ''' </summary>
     Private Declare Function GetVolumeInformation Lib "kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Long, ByVal lpVolumeSerialNumber As Long, ByVal lpMaximumComponentLength As Long, ByVal lpFileSystemFlags As Long, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Long) As Long
 
+    ''' <summary>
+    ''' Reads the volume label and file system name of the drive ("D", "D:" or "D:\"), joined with "|".
+    ''' </summary>
+    Public Function GetVolume(ByVal DriveLetterName As String) As String Implements ICOMWrapper.GetVolume
+        Dim VolumeName As New String(Chr(0), 256)
+        Dim FileSystemName As New String(Chr(0), 256)
+        GetVolumeInformation(Left(DriveLetterName, 1) & ":\", VolumeName, 256, 0, 0, 0, FileSystemName, 256)
+        Return VolumeName.Split(Chr(0))(0) & "|" & FileSystemName.Split(Chr(0))(0)
+    End Function
+
 #Region "Abstract Methods"
 
     Public MustOverride Sub InitialiseCOM() Implements ICOMWrapper.InitialiseCOM
