@@ -30,3 +30,20 @@ Public Class clsAuthenticate
         LOGON32_LOGON_NEW_CREDENTIALS = 9
     End Enum
 End Class
+
+''' <summary>
+''' Values that the pages compare request and cookie values with.
+''' </summary>
+Public Class Constants
+    'Abandon.aspx?Action=...: remove a new user, or close the window after the scripts were saved
+    Public Const ABANDON_FROM_NEW As String = "NEW"
+    Public Const ABANDON_SAVE_SCRIPTS As String = "SAVESCRIPTS"
+    'UserCookie roleId of an administrator
+    Public Const ADMINISTRATOR_ROLE As String = "1"
+End Class
+
+''' <summary>
+''' A user being set up, as kept in the session lists NewUsersInfo and PendingUsersInfo.
+''' </summary>
+Public Class SetupUser
+End Class

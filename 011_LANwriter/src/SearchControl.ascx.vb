@@ -131,7 +131,22 @@ Public MustInherit Class SearchControl
     End Property
 #End Region
 
+    ''' <summary>
+    ''' The handlers that fill a grid of the page with the search's result, by grid id.
+    ''' </summary>
+    Private _gridEvents As New Collections.Generic.Dictionary(Of String, EventHandler)
+
+    Public Sub AddEvent(ByVal gridName As String, ByVal handler As EventHandler)
+        _gridEvents(gridName) = handler
+    End Sub
+
+    ''' <summary>
+    ''' Runs after the page's Load, where the page adds its handlers: each one fills its grid.
+    ''' </summary>
     Private Sub SearchControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        For Each gridEvent As Collections.Generic.KeyValuePair(Of String, EventHandler) In _gridEvents
+            gridEvent.Value.Invoke(NamingContainer.FindControl(gridEvent.Key), EventArgs.Empty)
+        Next
     End Sub
 
 End Class

@@ -426,7 +426,7 @@ Public Class Step_1
     Protected WithEvents divCDActive As System.Web.UI.HtmlControls.HtmlGenericControl
     Protected WithEvents divCDInActive As System.Web.UI.HtmlControls.HtmlGenericControl
     Protected WithEvents divPenActive As System.Web.UI.HtmlControls.HtmlGenericControl
-    Protected WithEvents usrctrlErrMsg As LANwriter.ErrMsg
+    Protected WithEvents usrctrlErrMsg As Global.LANwriter.ErrMsg
 
     ''********* START **********DO NOT DELETE***********
     <DllImport("advapi32.dll", EntryPoint:="GetUserNameA")> _

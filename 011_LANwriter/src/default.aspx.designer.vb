@@ -38,6 +38,6 @@ Partial Public MustInherit Class DataGridPagerN
     Private intTempPageSize As Integer
     Private intAllowPaging As Integer
 
-    Public Event PageChanged As PageChangedEventHandler
-    Public Event FillPageCombo As FillPageComboEventHandler
+    Public Event PageChanged As DataGridPager.PageChangedEventHandler
+    Public Event FillPageCombo As DataGridPager.FillPageComboEventHandler
 End Class

@@ -61,7 +61,7 @@ Public NotInheritable Class ClsCryptography
         Return strEncr
     End Function
 
-    Private Shared Function Decrypt(ByVal strText As String, ByVal strDecrKey As String) As String
+    Public Shared Function Decrypt(ByVal strText As String, ByVal strDecrKey As String) As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
         Dim inputByteArray(strText.Length) As Byte

@@ -127,6 +127,10 @@ Public Class ApproverList
 
         Me.datagridList.DataSource = GetList()
         Me.datagridList.DataBind()
+        If Me.strApproverError <> "" Then
+            Me.usrctrlErrMsg.Show()
+            Me.usrctrlErrMsg.AddError(Me.strApproverError)
+        End If
 
     End Sub
 

@@ -71,19 +71,42 @@ Partial Class FTPserver
     Private objFTPServer As New CreateCD_BL.CCDBase.clsFTPServer()
 #End Region
 
+#Region " Events "
+    ''' <summary>
+    ''' FTPserver.aspx?FTPServerID=n edits entry n: its first load fills the form from the database.
+    ''' Without an id the page adds a new entry.
+    ''' </summary>
+    Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If Not IsPostBack AndAlso Request.QueryString("FTPServerID") <> "" Then
+            objFTPServer.LoadFTPServer(CLng(Request.QueryString("FTPServerID")))
+            PopulateDataofFTP_Classto_Controls()
+        End If
+    End Sub
+
+    Private Sub buttonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonSave.Click
+        PopulateHashTableData_to_FTP_class()
+        If Request.QueryString("FTPServerID") = "" Then
+            SaveFTPServer()
+        Else
+            objFTPServer.FTPServerid = CLng(Request.QueryString("FTPServerID"))
+            UpdateFTPServer()
+        End If
+    End Sub
+#End Region
+
 #Region " Utility Procedure "
     ''' <summary>
     ''' Fills the form from the loaded server entry.
     ''' </summary>
     Private Sub PopulateDataofFTP_Classto_Controls()
-        textDisplayName.Text = objFTPServer.DisplayName
+        textDisplayName.Text = objFTPServer.Serverdisplayname
         textDescription.Text = objFTPServer.Description
         ' Setting SelectedValue throws if the owner ID is not one of the list items, so the users
         ' list must be bound before this runs.
         dropdownlistUsers.SelectedValue = objFTPServer.OwnerSecurityID
         textUserName.Text = objFTPServer.UserName
         textServerName.Text = objFTPServer.ServerName
-        textDefaultDirectory.Text = objFTPServer.DefaultdirectoryName
+        textDefaultDirectory.Text = objFTPServer.Serverdefaultdirectory
         ' Only "R" selects Remote. Any other value, including an empty one, shows as Local.
         If objFTPServer.ServerType = "R" Then
             radiobuttonRemote.Checked = True
@@ -97,14 +120,14 @@ Partial Class FTPserver
     ''' the password included, so leading and trailing spaces are never stored.
     ''' </summary>
     Private Sub PopulateHashTableData_to_FTP_class()
-        objFTPServer.DisplayName = Trim(textDisplayName.Text)
+        objFTPServer.Serverdisplayname = Trim(textDisplayName.Text)
         objFTPServer.Description = Trim(textDescription.Text)
         objFTPServer.OwnerSecurityID = Trim(dropdownlistUsers.SelectedValue())
         objFTPServer.ServerName = Trim(textServerName.Text)
-        objFTPServer.DefaultdirectoryName = Trim(textDefaultDirectory.Text)
+        objFTPServer.Serverdefaultdirectory = Trim(textDefaultDirectory.Text)
         objFTPServer.UserName = Trim(textUserName.Text)
-        objFTPServer.Password = Trim(textPassword.Text)
-        objFTPServer.conmode = checkboxConnectionMode.Checked
+        objFTPServer.Serverpassword = Trim(textPassword.Text)
+        objFTPServer.ConnectionMode = checkboxConnectionMode.Checked
         ' ServerType is always set to "R" or "L". If neither radio button is checked, it falls
         ' back to Local.
         If radiobuttonRemote.Checked = True Then

@@ -147,7 +147,7 @@ Partial Public Class History
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents uctrlDatagridPager As Global.LANwriter.LANwriter.DataGridPagerN
+    Protected WithEvents uctrlDatagridPager As Global.LANwriter.DataGridPagerN
 
     '''<summary>
     '''uctrlDatagridPagerT control.
@@ -156,7 +156,7 @@ Partial Public Class History
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents uctrlDatagridPagerT As Global.LANwriter.LANwriter.DataGridPagerN
+    Protected WithEvents uctrlDatagridPagerT As Global.LANwriter.DataGridPagerN
 
     '''<summary>
     '''dropdownlistNameFields control.
@@ -300,7 +300,7 @@ Partial Public Class History
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlErrMsg As Global.LANwriter.LANwriter.ErrMsg
+    Protected WithEvents usrctrlErrMsg As Global.LANwriter.ErrMsg
 
     '''<summary>
     '''usrctrlSearchControl control.
@@ -309,7 +309,7 @@ Partial Public Class History
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlSearchControl As Global.LANwriter.LANwriter.SearchControl
+    Protected WithEvents usrctrlSearchControl As Global.LANwriter.SearchControl
 
     '''<summary>
     '''usrctrlSearchControlT control.
@@ -318,7 +318,7 @@ Partial Public Class History
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlSearchControlT As Global.LANwriter.LANwriter.SearchControl
+    Protected WithEvents usrctrlSearchControlT As Global.LANwriter.SearchControl
 
     '''<summary>
     '''dropdownlistStatusHead control.

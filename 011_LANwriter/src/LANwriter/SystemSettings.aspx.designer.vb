@@ -2,7 +2,7 @@ Namespace LANwriter
 Public Class SystemSettings
     Inherits System.Web.UI.Page
 
-    Protected WithEvents usrctrlErrMsg As Global.LANwriter.LANwriter.ErrMsg
+    Protected WithEvents usrctrlErrMsg As Global.LANwriter.ErrMsg
 
     Protected WithEvents buttonSave As Global.System.Web.UI.WebControls.Button
 

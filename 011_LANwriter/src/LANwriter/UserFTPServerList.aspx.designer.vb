@@ -30,7 +30,7 @@ Partial Public Class UserFTPServerList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlErrMsg As Global.LANwriter.LANwriter.ErrMsg
+    Protected WithEvents usrctrlErrMsg As Global.LANwriter.ErrMsg
     
     '''<summary>
     '''datagridList control.
@@ -57,7 +57,7 @@ Partial Public Class UserFTPServerList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents uctrlDatagridPager As Global.LANwriter.LANwriter.DataGridPager
+    Protected WithEvents uctrlDatagridPager As Global.LANwriter.DataGridPager
     
     '''<summary>
     '''hiddenLoadFirstTime control.
@@ -228,7 +228,7 @@ Partial Public Class UserFTPServerList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlSearchControl As Global.LANwriter.LANwriter.SearchControl
+    Protected WithEvents usrctrlSearchControl As Global.LANwriter.SearchControl
     
     '''<summary>
     '''labelFind control.

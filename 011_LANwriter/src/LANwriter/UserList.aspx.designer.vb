@@ -156,7 +156,7 @@ Partial Public Class UserList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlSearchControl As Global.LANwriter.LANwriter.SearchControl
+    Protected WithEvents usrctrlSearchControl As Global.LANwriter.SearchControl
     
     '''<summary>
     '''usrctrlErrMsg control.
@@ -165,7 +165,7 @@ Partial Public Class UserList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents usrctrlErrMsg As Global.LANwriter.LANwriter.ErrMsg
+    Protected WithEvents usrctrlErrMsg As Global.LANwriter.ErrMsg
     
     '''<summary>
     '''dropdownlistNameFields control.
@@ -363,7 +363,7 @@ Partial Public Class UserList
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents uctrlDatagridPager As Global.LANwriter.LANwriter.DataGridPagerN
+    Protected WithEvents uctrlDatagridPager As Global.LANwriter.DataGridPagerN
     
     '''<summary>
     '''textHiddenEndSearch control.

@@ -23,12 +23,13 @@ namespace CreateCD_BL.CCDBase
         private string Aserverdisplayname = string.Empty;
         private string Aserverdefaultdirectory = string.Empty;
         /// <summary>
-        /// New servers default to type 1 and connection mode 1 unless a caller sets otherwise; the
-        /// meaning of each number is decided by the code that reads it.
+        /// New servers default to type "L" (local; "R" is remote) and connection mode 1 unless a
+        /// caller sets otherwise; the meaning of the mode is decided by the code that reads it.
         /// </summary>
-        private int Aservertype = 1;
+        private string Aservertype = "L";
         private int Aconnectionmode = 1;
         private string Adescription = string.Empty;
+        private string AownerSecurityId = string.Empty;
 
         private static ArrayList objArrayList = new ArrayList();
         #endregion
@@ -111,7 +112,7 @@ namespace CreateCD_BL.CCDBase
             }
         }
 
-        public int ServerType
+        public string ServerType
         {
             get
             {
@@ -147,6 +148,51 @@ namespace CreateCD_BL.CCDBase
             }
         }
 
+        /// <summary>
+        /// The security id of the user who owns the entry.
+        /// </summary>
+        public string OwnerSecurityID
+        {
+            get
+            {
+                return this.AownerSecurityId;
+            }
+            set
+            {
+                this.AownerSecurityId = value;
+            }
+        }
+
+
+        #endregion
+
+        #region Public Methods
+
+        /// <summary>
+        /// Adds the entry to the database and takes the id it gets there. Returns the outcome's
+        /// message; after a database error clsGeneral.LWSQLError is set and the message is the
+        /// error's.
+        /// </summary>
+        public string SaveFTPserver()
+        {
+            return new clsFTPServerDao().Insert(this);
+        }
+
+        /// <summary>
+        /// Writes the entry back under its FTPServerid; returns as SaveFTPserver does.
+        /// </summary>
+        public string UpdateFTPServer()
+        {
+            return new clsFTPServerDao().Update(this);
+        }
+
+        /// <summary>
+        /// Fills the entry from the database's entry with the given id; false when there is none.
+        /// </summary>
+        public bool LoadFTPServer(long id)
+        {
+            return new clsFTPServerDao().Load(id, this);
+        }
 
         #endregion
     }
