@@ -7,7 +7,7 @@ export MONO_EVENTLOG_TYPE="local:$PWD/.run/eventlog"
 mkdir -p .run
 
 # Debian's packages: Mono to run the parts, and the hosts that stand in for Windows servers.
-PACKAGES="mono-complete slapd ldap-utils xvfb xauth postgresql"
+PACKAGES="mono-complete slapd ldap-utils xvfb xauth postgresql nginx-light mono-fastcgi-server4"
 if ! dpkg -s $PACKAGES >/dev/null 2>&1; then
     apt-get update -qq && apt-get install -y -qq $PACKAGES >/dev/null || exit 1
 fi
@@ -17,6 +17,7 @@ dotnet build LANwriter.slnx -v q -nologo 2>&1 | grep -E " error |rror\(s\)" ; [ 
 # Hosts the tests need, on loopback.
 bash hosts/ldap.sh || exit 1
 bash hosts/postgres.sh || exit 1
+bash hosts/web.sh && cp tests/web/seed.aspx 011_LANwriter/src/ || exit 1
 
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe)
 xvfb-run -a mono "$RUNNER" tests/VBTests/bin/Debug/net48/VBTests.dll tests/CSTests/bin/Debug/net48/CSTests.dll \

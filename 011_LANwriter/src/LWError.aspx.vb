@@ -41,14 +41,14 @@ Public Class LWError
             SQLError = HttpContext.Current.Session("SQLError")
             HttpContext.Current.Session("SQLError") = Nothing
             ' InnerText is HTML-encoded, so message text is shown literally rather than as markup.
-            trSQLError.InnerText = SQLError
+            trSQLError.Cells(0).InnerText = SQLError
         Else
             trSQLError.Visible = False
         End If
         If String.IsNullOrEmpty(ErrorMessage) Then
             trServerError.Visible = False
         Else
-            trServerError.InnerText = ErrorMessage
+            trServerError.Cells(0).InnerText = ErrorMessage
         End If
     End Sub
 

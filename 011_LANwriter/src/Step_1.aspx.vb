@@ -443,10 +443,9 @@ Public Class Step_1
 
 
     ''' <summary>
-    ''' Collects client script during Page_Load. It is created only when a directory to write was
-    ''' found.
+    ''' Collects client script during Page_Load.
     ''' </summary>
-    Private strForm As StringBuilder
+    Private strForm As New StringBuilder
     Private FileTransfer As Object
 
 

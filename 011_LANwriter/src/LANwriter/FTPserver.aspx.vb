@@ -1,5 +1,5 @@
 Namespace LANwriter
-Partial Class FTPserver
+Partial Public Class FTPserver
     Inherits System.Web.UI.Page
 
 #Region " Web Form Designer Generated Code "
