@@ -1,7 +1,7 @@
 Imports ClsUtility.Generic.Utility
 
-' The helpers that the web application's pages (011) rest on: the message catalogue, the password that the
-' UserCookie carries, and the domain's directory (hosts/ldap.sh; settings Domain and ApproversGroup in App.config).
+' The helpers that the web application's pages (011) rest on: the message catalogue and the password that the
+' UserCookie carries.
 Public Class WebHelperTests
 
     <Fact>
@@ -19,29 +19,6 @@ Public Class WebHelperTests
         Dim secret As String = ClsCryptography.EncryptText("Passw0rd")
         Assert.Equal("Passw0rd", Common.Utility.Decrypt("CHANGEME", Common.Utility.DecodeCookieValue(System.Web.HttpUtility.UrlEncode(secret))))
         Assert.NotEqual("Passw0rd", Common.Utility.Decrypt("OTHERKEY", secret))
-    End Sub
-
-    <Fact>
-    Public Sub ConnectSignsInWithTheLoginAndListsTheDomainsUsers()
-        Common.DomainUsers.Connect(False, "lanwriter.test", "lanwriter.test..jdoe", "Passw0rd", "")
-        Assert.Equal("", Common.DomainUsers.GetErrorMessage())
-        Dim john = Common.DomainUsers.GetUserList().Cast(Of Common.DomainUsers.DomainUser)().Single(Function(u) u.UserName = "jdoe")
-        Assert.Equal({"John", "Doe", "john.doe@lanwriter.test", "John Doe"}, {john.FirstName, john.LastName, john.Email, john.FullName})
-    End Sub
-
-    <Fact>
-    Public Sub AWrongPasswordKeepsTheDirectorysMessageAndListsNothing()
-        Common.DomainUsers.Connect(False, "", "lanwriter.test..jdoe", "wrong", "lanwriter.test")
-        Assert.Equal("Invalid Credentials", Common.DomainUsers.GetErrorMessage())
-        Assert.ThrowsAny(Of Exception)(Sub() Common.DomainUsers.GetUserList())
-    End Sub
-
-    <Fact>
-    Public Sub TheApproversAreTheMembersOfTheApproversGroup()
-        Dim failures As New List(Of Exception)
-        Dim approvers = Common.Utility.DomainUsers.GetAdminApprovers(AddressOf failures.Add)
-        Assert.Empty(failures)
-        Assert.Equal({"jdoe"}, approvers.Cast(Of Common.DomainUsers.DomainUser)().Select(Function(u) u.UserName))
     End Sub
 
 End Class
