@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Web
 
 Namespace Global.Common
 ''' <summary>
