@@ -14,9 +14,7 @@ fi
 
 dotnet build LANwriter.slnx -v q -nologo 2>&1 | grep -E " error |rror\(s\)" ; [ "${PIPESTATUS[0]}" = 0 ] || exit 1
 
-# Hosts the tests need, on loopback.
-bash hosts/ldap.sh || exit 1
-bash hosts/postgres.sh || exit 1
+# Hosts the tests need, on loopback: the site, with the database and the directory that hosts/web.sh starts.
 bash hosts/web.sh && cp tests/web/seed.aspx 011_LANwriter/src/ || exit 1
 
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe)

@@ -100,10 +100,6 @@ Public Class Step_1
             ' routed to usrctrlErrMsg.
             If strDirectory.CompareTo("") <> 0 Then
 
-                If Me.strForm Is Nothing Then
-                    Me.strForm = New StringBuilder
-                End If
-
                 Me.strForm.Append("window.status ='Collecting File Statistics for:" & strDirectory & " ';")
             End If
         End If
