@@ -56,7 +56,7 @@ Public Class CreateDomainUser
             End If
 
             Dim cdu As DomainUserManager.CreateDomainUser = New DomainUserManager.CreateDomainUser
-            Dim rt1 As Boolean = cdu.ChekcIFUserExistInWindows( _
+            Dim rt1 As Integer = cdu.ChekcIFUserExistInWindows( _
                 VPServerDomain, _
                 PTServerDomain, _
                 PTServerUserName, _
@@ -173,8 +173,14 @@ Public Class CreateDomainUser
         Dim AddUserToNTLMSAMDBIfUserDoesNotExist_Result As Integer
         AddUserToNTLMSAMDBIfUserDoesNotExist_Result = 0
         AddUserToNTLMSAMDBIfUserDoesNotExist_Result = userMngr.AddUserToNTLMSAMDBIfUserDoesNotExist(hInParams)
-        ' "created", "deleted" and "exists" are the texts the calling setup program reads.
-        Console.Write("created")
+        ' "created", "deleted" and "exists" are the texts the calling setup program reads; a failed
+        ' add gives 2, for which the caller prints 1.
+        If AddUserToNTLMSAMDBIfUserDoesNotExist_Result = 0 Then
+            Console.Write("created")
+            out = 1
+        Else
+            out = 2
+        End If
         Return out
 
     End Function

@@ -60,7 +60,7 @@ namespace ASPNet_App
 		}
 		
 		/// <summary>
-		/// Builds an empty document without filling it, so GetProperties still returns null
+		/// Builds an empty document without filling it, so GetProperties returns null
 		/// afterwards. If "givenname" holds several values, the last one wins.
 		/// </summary>
 		public virtual string InitializeForFName(ResultPropertyCollection propColl)
@@ -72,6 +72,7 @@ namespace ASPNet_App
 			try
 			{
 				m_obPropertiesDoc = new XmlDocument();
+				m_bInitialized = false;
 
 				XmlNode topNode = AppendTopLevelNode();
 				if(topNode==null)
@@ -110,6 +111,7 @@ namespace ASPNet_App
 			try
 			{
 				m_obPropertiesDoc = new XmlDocument();
+				m_bInitialized = false;
 
 				XmlNode topNode = AppendTopLevelNode();
 				if(topNode==null)
@@ -147,6 +149,7 @@ namespace ASPNet_App
 			try
 			{
 				m_obPropertiesDoc = new XmlDocument();
+				m_bInitialized = false;
 
 				XmlNode topNode = AppendTopLevelNode();
 				if(topNode==null)
@@ -185,6 +188,7 @@ namespace ASPNet_App
 			try
 			{
 				m_obPropertiesDoc = new XmlDocument();
+				m_bInitialized = false;
 
 				XmlNode topNode = AppendTopLevelNode();
 				if(topNode==null)
@@ -213,8 +217,8 @@ namespace ASPNet_App
 		}
 
 		/// <summary>
-		/// Returns null until Initialize has succeeded, even though the InitializeFor methods also
-		/// replace the document.
+		/// Returns null until Initialize has succeeded, and again once an InitializeFor method has
+		/// replaced the document.
 		/// </summary>
 		public XmlDocument GetProperties()
 		{

@@ -71,12 +71,14 @@ namespace ASPNet_App
 			catch(NotSupportedException e)
 			{
 				m_strErrors+=e.Message;
+				search.Dispose();
 				return "";
 			}
 			catch (Exception e1)
 			{
 				m_strErrors+="\n";
 				m_strErrors+=e1.Message;
+				search.Dispose();
 				return "";
 			}
 
@@ -95,6 +97,11 @@ namespace ASPNet_App
 				m_strErrors+="\n";
 				m_strErrors+=e.Message;
 				return "";
+			}
+			finally
+			{
+				sersults.Dispose();
+				search.Dispose();
 			}
 			return "";
 		}
@@ -120,12 +127,14 @@ namespace ASPNet_App
 			catch(NotSupportedException e)
 			{
 				m_strErrors+=e.Message;
+				search.Dispose();
 				return "";
 			}
 			catch (Exception e1)
 			{
 				m_strErrors+="\n";
 				m_strErrors+=e1.Message;
+				search.Dispose();
 				return "";
 			}
 
@@ -144,6 +153,11 @@ namespace ASPNet_App
 				m_strErrors+="\n";
 				m_strErrors+=e.Message;
 				return "";
+			}
+			finally
+			{
+				sersults.Dispose();
+				search.Dispose();
 			}
 			return "";
 		}
@@ -169,12 +183,14 @@ namespace ASPNet_App
 			catch(NotSupportedException e)
 			{
 				m_strErrors+=e.Message;
+				search.Dispose();
 				return "";
 			}
 			catch (Exception e1)
 			{
 				m_strErrors+="\n";
 				m_strErrors+=e1.Message;
+				search.Dispose();
 				return "";
 			}
 
@@ -193,6 +209,11 @@ namespace ASPNet_App
 				m_strErrors+="\n";
 				m_strErrors+=e.Message;
 				return "";
+			}
+			finally
+			{
+				sersults.Dispose();
+				search.Dispose();
 			}
 			return "";
 		}
@@ -218,12 +239,14 @@ namespace ASPNet_App
 			catch(NotSupportedException e)
 			{
 				m_strErrors+=e.Message;
+				search.Dispose();
 				return "";
 			}
 			catch (Exception e1)
 			{
 				m_strErrors+="\n";
 				m_strErrors+=e1.Message;
+				search.Dispose();
 				return "";
 			}
 
@@ -242,6 +265,11 @@ namespace ASPNet_App
 				m_strErrors+="\n";
 				m_strErrors+=e.Message;
 				return "";
+			}
+			finally
+			{
+				sersults.Dispose();
+				search.Dispose();
 			}
 			return "";
 		}
@@ -271,12 +299,14 @@ namespace ASPNet_App
 			catch(NotSupportedException e)
 			{
 				m_strErrors+=e.Message;
+				search.Dispose();
 				return xmlDoc;
 			}
 			catch (Exception e1)
 			{
 				m_strErrors+="\n";
 				m_strErrors+=e1.Message;
+				search.Dispose();
 				return null;
 			}
 
@@ -303,6 +333,11 @@ namespace ASPNet_App
 				m_strErrors+="\n";
 				m_strErrors+=e.Message;
 				return null;
+			}
+			finally
+			{
+				sersults.Dispose();
+				search.Dispose();
 			}
 			return xmlDoc;
 		}
@@ -366,6 +401,10 @@ namespace ASPNet_App
 				search.Dispose();
 				return null;
 			}
+			finally
+			{
+				sersults.Dispose();
+			}
 
 			search.Dispose();
 			return usersArray;
@@ -426,6 +465,10 @@ namespace ASPNet_App
 				m_strErrors+=e.Message;
 				search.Dispose();
 				return null;
+			}
+			finally
+			{
+				sersults.Dispose();
 			}
 
 			search.Dispose();

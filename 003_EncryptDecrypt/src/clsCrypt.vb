@@ -67,6 +67,7 @@ Public Class ClsCrypt
             cs.FlushFinalBlock()
             strDecrypted = System.Text.Encoding.UTF8.GetString(ms.ToArray())
         Catch ex As CryptographicException
+            Throw
         End Try
         Return strDecrypted
     End Function

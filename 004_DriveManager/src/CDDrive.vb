@@ -32,7 +32,7 @@ Public Class CDDrive
             Dim lw As RegistryKey
             lw = regrun.CreateSubKey("LANWriter")
             Dim drives As RegistryKey
-            drives = regrun.CreateSubKey("Drives")
+            drives = lw.CreateSubKey("Drives")
             lw.SetValue("Drives", alldrives)
         End If
     End Sub

@@ -110,9 +110,9 @@ Public Class Form1
 				Do While enumObjectCollection.MoveNext
 					objWMIObject = CType(enumObjectCollection.Current, ManagementObject)
 					temp2 = objWMIObject.Item("path").ToString
-					temp = Split(LCase(temp2), LCase(strShareName))
-					'check for matching pathname
-					If UBound(temp) > 0 Then
+					temp = Split(LCase(temp2) & Path.DirectorySeparatorChar, LCase(strShareName).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)
+					'check for matching pathname: the folder itself or one under it
+					If UBound(temp) > 0 AndAlso strShareName <> "" Then
 						' This removes only the share. The folder and its files stay.
 						objWMIObject.Delete()
 						blnShareFound = True

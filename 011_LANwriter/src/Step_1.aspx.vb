@@ -89,11 +89,11 @@ Public Class Step_1
         If Not Me.IsPostBack Then
 
 
-            ' strDirectory and CD_DRIVE are appended as they are, without URL encoding.
+            ' strDirectory and CD_DRIVE are URL encoded, as a path may hold spaces, & or #.
             Me.hrefExplorer.HRef = SessionInfo.AppDir & "modExplore.aspx"
-            Me.hrefExplorer.HRef &= "?Path=" & strDirectory
+            Me.hrefExplorer.HRef &= "?Path=" & Server.UrlEncode(strDirectory)
             Me.hrefExplorer.HRef &= "&blnCD=1"
-            Me.hrefExplorer.HRef &= "&Drive=" & CD_DRIVE
+            Me.hrefExplorer.HRef &= "&Drive=" & Server.UrlEncode(CD_DRIVE)
 
             ' CompareTo is called on strDirectory, so readCurrentDirectoryToWrite must return a
             ' String, not Nothing. This line is outside the Try, so an exception here is not
@@ -313,9 +313,10 @@ Public Class Step_1
             End With
 
         Else
-            ' With nothing stored, the CD and all InActive divs and tdCD get "block", while
-            ' divPenActive, divFTPActive, tdPen and tdFTP get "none". These strings become the
-            ' whole style attribute value.
+            ' With nothing stored, the CD and all InActive divs get "block", while divPenActive
+            ' and divFTPActive get "none". These strings become the whole style attribute value.
+            ' The cells keep the display the selection above gave them; else tdCD is shown and
+            ' tdPen and tdFTP are hidden.
             Me.divCDActive.Attributes.Add("style", "block")
         End If
 
@@ -379,8 +380,8 @@ Public Class Step_1
                 Me.tdCD.Attributes.Add("style", .Attributes("style"))
 
             End With
-        Else
-            Me.tdCD.Attributes.Add("style", "block")
+        ElseIf Me.tdCD.Attributes("style") Is Nothing Then
+            Me.tdCD.Attributes.Add("style", "display:block")
         End If
 
         If Not Application.Get(SessionInfo.AppKey & "tdPen" & Session.SessionID) Is Nothing Then
@@ -389,8 +390,8 @@ Public Class Step_1
                 Me.tdPen.Attributes.Add("style", .Attributes("style"))
 
             End With
-        Else
-            Me.tdPen.Attributes.Add("style", "none")
+        ElseIf Me.tdPen.Attributes("style") Is Nothing Then
+            Me.tdPen.Attributes.Add("style", "display:none")
         End If
 
 
@@ -400,8 +401,8 @@ Public Class Step_1
                 Me.tdFTP.Attributes.Add("style", .Attributes("style"))
 
             End With
-        Else
-            Me.tdFTP.Attributes.Add("style", "none")
+        ElseIf Me.tdFTP.Attributes("style") Is Nothing Then
+            Me.tdFTP.Attributes.Add("style", "display:none")
         End If
 
     End Sub

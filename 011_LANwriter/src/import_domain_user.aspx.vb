@@ -127,7 +127,7 @@ Public Class import_domain_user
         Catch ex As Exception
             'Internal Error-Please retry after sometimes
             Me.usrctrlErrMsg.Show()
-            Me.usrctrlErrMsg.AddError(CStr(ViewState("strErrorMessage")), True)    'Internal Datagrid error
+            Me.usrctrlErrMsg.AddError(If(CStr(ViewState("strErrorMessage")), ex.Message), True)    'Internal Datagrid error, else the failure before the connection
         End Try
     End Sub
 

@@ -28,13 +28,13 @@ Public NotInheritable Class ClsCryptography
 
     Public Overloads Shared Function EncryptText(ByVal strText As String) As String
 
-        Return Encrypt(strText, "CHANGEME")
+        Return Encrypt(strText, If(System.Configuration.ConfigurationManager.AppSettings("CryptographyKey"), "CHANGEME"))
 
     End Function
 
     Public Overloads Shared Function DecryptText(ByVal strText As String) As String
 
-        Return Decrypt(strText, "CHANGEME")
+        Return Decrypt(strText, If(System.Configuration.ConfigurationManager.AppSettings("CryptographyKey"), "CHANGEME"))
 
     End Function
 
@@ -78,6 +78,7 @@ Public NotInheritable Class ClsCryptography
             cs.FlushFinalBlock()
             strDecr = System.Text.Encoding.UTF8.GetString(ms.ToArray())
         Catch e As System.Security.Cryptography.CryptographicException
+            Throw
         End Try
         Return strDecr
     End Function

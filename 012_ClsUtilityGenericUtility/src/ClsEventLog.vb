@@ -26,9 +26,11 @@ Public NotInheritable Class ClsEventLog
                 EventLog.CreateEventSource(appName, logName)
             End If
 
-            objEventLog.Log = logName
-            objEventLog.Source = appName
-            objEventLog.WriteEntry(entry, eventType)
+            SyncLock objEventLog
+                objEventLog.Log = EventLog.LogNameFromSourceName(appName, ".")
+                objEventLog.Source = appName
+                objEventLog.WriteEntry(entry, eventType)
+            End SyncLock
             Return True
         Catch ex As Security.SecurityException
             Return False

@@ -171,7 +171,8 @@ Public NotInheritable Class ClsFileHandling
     Public Shared Function GetAbsolutePath(ByVal fileId As HtmlInputFile) As String
         'Check for Null filename.
         If fileId.PostedFile.FileName.Trim.Length <> 0 Then
-            Return Path.GetFullPath(fileId.PostedFile.FileName)
+            ' A bare name, as most browsers post it, has no path of the client's to resolve.
+            Return If(Path.IsPathRooted(fileId.PostedFile.FileName), Path.GetFullPath(fileId.PostedFile.FileName), fileId.PostedFile.FileName)
         End If
 
     End Function

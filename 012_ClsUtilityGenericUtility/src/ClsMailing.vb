@@ -106,19 +106,21 @@ Public NotInheritable Class ClsMailing
             End If
 
 
-            ' Set the Smtp Mail Server if it value is passed in
-            If smtpMailServer <> "" Then
-                SmtpMail.SmtpServer = smtpMailServer
-            End If
+            ' Set the Smtp Mail Server if it value is passed in; the lock keeps it for this message alone
+            SyncLock GetType(SmtpMail)
+                If smtpMailServer <> "" Then
+                    SmtpMail.SmtpServer = smtpMailServer
+                End If
 
-            Try
-                SmtpMail.Send(myMailMessage)
-                Return True
-            Catch smtpExc As HttpException
-                Return False
-            Catch IndexOutExc As IndexOutOfRangeException
-                Return False
-            End Try
+                Try
+                    SmtpMail.Send(myMailMessage)
+                    Return True
+                Catch smtpExc As HttpException
+                    Return False
+                Catch IndexOutExc As IndexOutOfRangeException
+                    Return False
+                End Try
+            End SyncLock
 
         End If
     End Function

@@ -60,7 +60,7 @@ Public NotInheritable Class ClsSqlFunc
         Do While objDRDetails.Read
 
             For intCounter = 0 To intColCount - 1
-                hstData.Add(objDRDetails.GetName(intCounter), objDRDetails.GetValue(intCounter))
+                hstData(objDRDetails.GetName(intCounter)) = objDRDetails.GetValue(intCounter)
             Next
 
         Loop

@@ -63,9 +63,9 @@ namespace Interop_IMAPI
                     }
                 }
                 
-                // Only type 1 recorders are gathered; their drive letters are joined with "|",
-                // e.g. "D:\|E:\".
-                if (1 == recorderType)
+                // Write-once (1) and rewritable (2) recorders are gathered; their drive letters are
+                // joined with "|", e.g. "D:\|E:\".
+                if (1 == recorderType || 2 == recorderType)
                     if(writableDrives != "")
                         writableDrives = writableDrives + "|" + drive;
                     else
@@ -75,7 +75,7 @@ namespace Interop_IMAPI
             // Needs write access to HKLM\Software, so the process must run elevated.
             Microsoft.Win32.RegistryKey key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software",true);
             Microsoft.Win32.RegistryKey subKey = key.CreateSubKey("LANWriter");
-            Microsoft.Win32.RegistryKey subKey1 = key.CreateSubKey("Drives");
+            Microsoft.Win32.RegistryKey subKey1 = subKey.CreateSubKey("Drives");
             // Writes an empty string when no recorder is writable.
             subKey.SetValue("Drives", writableDrives); 
         }

@@ -13,7 +13,7 @@ namespace Interop_IMAPI
         void Open();
         void EnumDiscMasterFormats(out IntPtr ppEnum);
         void GetActiveDiscMasterFormat(ref Guid lpiid);
-        void SetActiveDiscMasterFormat(Guid riid, IntPtr ppUnk);
+        void SetActiveDiscMasterFormat(ref Guid riid, out IntPtr ppUnk);
         /// <summary>
         /// Only Open and EnumDiscRecorders are called; the rest hold vtable slots.
         /// </summary>

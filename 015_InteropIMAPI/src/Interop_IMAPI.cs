@@ -12,23 +12,23 @@ namespace Interop_IMAPI
         /// Declaration order fixes each method's vtable slot and must stay as listed.
         /// </summary>
         void Init(IntPtr pbyUniqueID, UInt32 nulIDSize, UInt32 nulDriveNumber);
-        void GetRecorderGUID(IntPtr pbyUniqueID, UInt32 ulBufferSize, UInt32 pulReturnSizeRequired);
+        void GetRecorderGUID(IntPtr pbyUniqueID, UInt32 ulBufferSize, out UInt32 pulReturnSizeRequired);
         /// <summary>
-        /// Type 1 is the value the mapper treats as writable.
+        /// Types 1 (write-once) and 2 (rewritable) are the values the mapper treats as writable.
         /// </summary>
         void GetRecorderType(out Int64 fTypeCode);
         void GetDisplayNames(
-            [In, Out] String pbstrVenderID,
-            [In, Out] String pbstrProductID,
-            [In, Out] String pbstrRevision);
-        void GetBasePnPID([Out] String pbstrBasePnPID);
+            [MarshalAs(UnmanagedType.BStr)] ref String pbstrVenderID,
+            [MarshalAs(UnmanagedType.BStr)] ref String pbstrProductID,
+            [MarshalAs(UnmanagedType.BStr)] ref String pbstrRevision);
+        void GetBasePnPID([MarshalAs(UnmanagedType.BStr)] out String pbstrBasePnPID);
         /// <summary>
         /// The BStr path is compared with QueryDosDevice output, so its form must match that string
         /// exactly.
         /// </summary>
         void GetPath([Out, MarshalAs(UnmanagedType.BStr)] out String pbstrPath);
         void GetRecorderProperties(out IntPtr ppPropStg);
-        void SetRecorderProperties(out IntPtr pPropStg);
+        void SetRecorderProperties(IntPtr pPropStg);
         void GetRecorderState(out UInt32 pulDevStateFlags);
         void OpenExclusive();
         void QueryMediaType(out UInt32 fMediaType, out UInt32 fMediaFlags);

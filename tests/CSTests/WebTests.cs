@@ -37,13 +37,16 @@ public class WebTests
         string uploads = (string)Registry.GetValue(LANwriterKey, "UPLOADS", "");
         if (string.IsNullOrEmpty(uploads))
             Registry.SetValue(LANwriterKey, "UPLOADS", uploads = Path.Combine(Path.GetTempPath(), "lanwriter-uploads"));
-        string project = Path.Combine(uploads, "web7");
+        string project = Path.Combine(uploads, "web 7&x#1");
         Directory.CreateDirectory(project);
-        Seed("app.ProjectID=web7&app.ProjectName=Holiday&app.SelectedDeviceID:=2&app.PD_Free_Space_=1234");
+        Seed("app.ProjectID=" + Uri.EscapeDataString("web 7&x#1") + "&app.ProjectName=Holiday&app.SelectedDeviceID:=2&app.PD_Free_Space_=1234");
         string page = Send("Step_1.aspx");
-        Assert.Contains("href=\"/modExplore.aspx?Path=" + project + "&amp;blnCD=1", page);
+        Assert.Contains("href=\"/modExplore.aspx?Path=%2f", page);
+        Assert.Contains("%2fweb+7%26x%231&amp;blnCD=1", page);
         Assert.Contains("window.status ='Collecting File Statistics for:" + project + " ';", page);
         Assert.Contains("value=\"radiobuttonPen\" checked=\"checked\"", page);
+        Assert.Contains("<td id=\"tdCD\" style=\"display:none\">", page);
+        Assert.Contains("<td id=\"tdPen\" style=\"display:block\">", page);
         Assert.Contains("innerHTML = '1234'", page);
         Assert.Contains("value=\"Project Name - Holiday\"", page);
     }
@@ -89,7 +92,27 @@ public class WebTests
         Assert.Contains("<td>jdoe</td><td>John</td><td>Doe</td><td>john.doe@lanwriter.test</td><td>John Doe</td>", page);
         Assert.DoesNotContain("asmith", page);
         UserCookie("roleId=2");
-        Assert.Contains("<option value=\"0\">Top Approver</option>", Send("LANwriter/ApproverList.aspx"));
+        page = Send("LANwriter/ApproverList.aspx");
+        Assert.Contains("<option value=\"0\">Top Approver</option>", page);
+
+        // A search posts the page back, and the grid is filled anew from the directory.
+        Approver("add");
+        try { Assert.Contains("<td>asmith</td>", PostBack("LANwriter/ApproverList.aspx", page, "imagebuttonSearch.x=1&imagebuttonSearch.y=1")); }
+        finally { Approver("delete"); }
+    }
+
+    // Adds Ann Smith to, or deletes her from, the directory's approvers' group.
+    static void Approver(string change)
+    {
+        var info = new System.Diagnostics.ProcessStartInfo("ldapmodify", "-x -H ldap://127.0.0.1 -D cn=admin,dc=lanwriter,dc=test -w secret")
+            { UseShellExecute = false, RedirectStandardInput = true };
+        using (var ldapmodify = System.Diagnostics.Process.Start(info))
+        {
+            ldapmodify.StandardInput.Write("dn: cn=Approvers,ou=Users,dc=lanwriter,dc=test\nchangetype: modify\n" + change +
+                ": member\nmember: cn=Ann Smith,ou=Users,dc=lanwriter,dc=test\n");
+            ldapmodify.StandardInput.Close();
+            ldapmodify.WaitForExit();
+        }
     }
 
     [Fact]
@@ -121,7 +144,7 @@ public class WebTests
         Seed("session.LoginID=admin&session.RootKey=" + name + "&session.RootID=7&session.Path=/a&session.CurrentSelectedItem=b");
         PostBack("LANwriter/FTPserver.aspx", Send("LANwriter/FTPserver.aspx"),
             "textDisplayName=" + Uri.EscapeDataString(name) + "&textServerName=ftp.lanwriter.test&textUserName=burner&textPassword=s3cret" +
-            "&textDefaultDirectory=/in&textDescription=first&servertype=radiobuttonRemote&buttonSave=Save");
+            "&textDefaultDirectory=/in&textDescription=first&servertype=radiobuttonRemote&checkboxConnectionMode=on&buttonSave=Save");
         Assert.Equal("FTP server added", Seed("show=ErrorStatus").Trim());
 
         using (var connection = new NpgsqlConnection(ConfigurationManager.ConnectionStrings["LANwriter"].ConnectionString))
@@ -134,6 +157,7 @@ public class WebTests
             string page = Send(edit);
             Assert.Contains("value=\"" + name + "\"", page);
             Assert.Contains("value=\"radiobuttonRemote\" checked=\"checked\"", page);
+            Assert.Contains("name=\"checkboxConnectionMode\" checked=\"checked\"", page);
             PostBack(edit, page, "textDisplayName=" + Uri.EscapeDataString(name) + "&textServerName=ftp2.lanwriter.test&textUserName=burner" +
                 "&textPassword=s3cret&textDefaultDirectory=/in&textDescription=second&servertype=radiobuttonLocal&buttonSave=Save");
             Assert.Equal("FTP server updated", Seed("show=ErrorStatus").Trim());

@@ -99,13 +99,13 @@ Public Class UninstallSharesTests
     <Fact>
     Public Sub RemovesTheSharesUnderUploadsAndArchives()
         SetLANwriterValue("UPLOADS", IO.Path.Combine(folder, "UPLOADS"))
-        SetLANwriterValue("ARCHIVES", IO.Path.Combine(folder, "Archives"))
-        Dim repository As String = Shares(IO.Path.Combine("uploads", "p1"), IO.Path.Combine("Archives", "a1"), "Data")
+        SetLANwriterValue("ARCHIVES", IO.Path.Combine(folder, "Archives") & "/")
+        Dim repository As String = Shares(IO.Path.Combine("uploads", "p1"), IO.Path.Combine("Archives", "a1"), "Data", "uploadsOld")
 
         Using p As Process = Process.Start(New ProcessStartInfo("xvfb-run", "-a mono """ & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "UninstallShares.exe") & """") With {.UseShellExecute = False})
             Assert.True(p.WaitForExit(60000))
         End Using
-        Assert.Equal({"Data"}, ShareNames(repository))
+        Assert.Equal({"Data", "uploadsOld"}, ShareNames(repository))
     End Sub
 
     <Fact>

@@ -82,7 +82,7 @@ Public Class FileHandlingTests
         Assert.Equal(".txt", results("GetFileExtension"))
         Assert.Equal(7, results("GetFileLength"))
         Assert.True(CBool(results("IsFileExist")))
-        Assert.Equal(Path.Combine(Environment.CurrentDirectory, "report.txt"), results("GetAbsolutePath"))
+        Assert.Equal("report.txt", results("GetAbsolutePath"))
         Assert.True(CBool(results("UploadFile(BaseDir)")))
         Assert.True(CBool(results("UploadFile(path)")))
         Assert.Equal("burn me", File.ReadAllText(baseDir & "report.txt"))

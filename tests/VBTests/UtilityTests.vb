@@ -13,7 +13,24 @@ Public Class CryptographyTests
     <Fact>
     Public Sub TextOfAnotherKeyIsNotDecrypted()
         Dim otherKey As String = New EncryptDecrypt.ClsCrypt().EncryptText("some text")
-        Assert.NotEqual("some text", ClsCryptography.DecryptText(otherKey))
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() ClsCryptography.DecryptText(otherKey))
+    End Sub
+
+    ' The key is the setting CryptographyKey of the program's config, not the built-in one. A domain of its own
+    ' reads this project's config, whatever System.Web has made of the tests' domain.
+    <Fact>
+    Public Sub TheKeyComesFromTheProgramsConfig()
+        Dim domain As AppDomain = AppDomain.CreateDomain("config", Nothing, New AppDomainSetup With {
+            .ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = GetType(CryptographyTests).Assembly.Location & ".config"})
+        domain.DoCallBack(AddressOf EncryptInThisDomain)
+        Dim secret As String = CStr(domain.GetData("secret"))
+        AppDomain.Unload(domain)
+        Assert.Equal("some text", ClsCryptography.Decrypt(secret, "T3stK3y!"))
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() ClsCryptography.Decrypt(secret, "CHANGEME"))
+    End Sub
+
+    Private Shared Sub EncryptInThisDomain()
+        AppDomain.CurrentDomain.SetData("secret", ClsCryptography.EncryptText("some text"))
     End Sub
 
 End Class
@@ -28,6 +45,11 @@ Public Class EventLogTests
         Dim found = New EventLog("ApplicationLog").Entries.Cast(Of EventLogEntry)().Single(Function(e) e.Message = entry)
         Assert.Equal("LANwriterTests", found.Source)
         Assert.Equal(EventLogEntryType.Warning, found.EntryType)
+
+        ' A source kept in another log is written there by the default overloads too.
+        Assert.True(ClsEventLog.WriteToEventLog("J17 other log", "LANwriterOther", EventLogEntryType.Information, "OtherLog"))
+        Assert.True(ClsEventLog.WriteToEventLog(entry, "LANwriterOther"))
+        Assert.Equal("LANwriterOther", New EventLog("OtherLog").Entries.Cast(Of EventLogEntry)().Single(Function(e) e.Message = entry).Source)
     End Sub
 
 End Class

@@ -16,9 +16,9 @@ Public Class WebHelperTests
     <Fact>
     Public Sub TheCookiesPasswordIsDecodedThenDecryptedWithThePassPhrase()
         Assert.Equal("a+b/c==", Common.Utility.DecodeCookieValue("a%2Bb%2Fc%3D%3D"))
-        Dim secret As String = ClsCryptography.EncryptText("Passw0rd")
-        Assert.Equal("Passw0rd", Common.Utility.Decrypt("CHANGEME", Common.Utility.DecodeCookieValue(System.Web.HttpUtility.UrlEncode(secret))))
-        Assert.NotEqual("Passw0rd", Common.Utility.Decrypt("OTHERKEY", secret))
+        Dim secret As String = New EncryptDecrypt.ClsCrypt().EncryptText("Passw0rd")
+        Assert.Equal("Passw0rd", Common.Utility.Decrypt("KEY_HERE", Common.Utility.DecodeCookieValue(System.Web.HttpUtility.UrlEncode(secret))))
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() Common.Utility.Decrypt("OTHERKEY", secret))
     End Sub
 
 End Class

@@ -32,7 +32,7 @@ namespace Interop_IMAPI
 		void Open();
 		void EnumDiscMasterFormats(out IntPtr ppEnum);
 		void GetActiveDiscMasterFormat(ref Guid lpiid);
-		void SetActiveDiscMasterFormat(Guid riid, IntPtr ppUnk);
+		void SetActiveDiscMasterFormat(ref Guid riid, out IntPtr ppUnk);
 		/// Return Type: void
 		///pEnumDiscRecorders: IEnumDiscRecorders**
 		void EnumDiscRecorders(out IEnumDiscRecorders ppEnum);
@@ -59,10 +59,10 @@ namespace Interop_IMAPI
 	interface IDiscRecorder
 	{
 		void Init(IntPtr pbyUniqueID, uint nulIDSize, uint nulDriveNumber);
-		void GetRecorderGUID(IntPtr pbyUniqueID, uint ulBufferSize, uint pulReturnSizeRequired);
+		void GetRecorderGUID(IntPtr pbyUniqueID, uint ulBufferSize, out uint pulReturnSizeRequired);
 		void GetRecorderType(out long fTypeCode);
-		void GetDisplayNames([Out, In] string pbstrVenderID, [Out, In] string pbstrProductID, [Out, In] string pbstrRevision);
-		void GetBasePnPID([Out] string pbstrBasePnPID);
+		void GetDisplayNames([MarshalAs(UnmanagedType.BStr)] ref string pbstrVenderID, [MarshalAs(UnmanagedType.BStr)] ref string pbstrProductID, [MarshalAs(UnmanagedType.BStr)] ref string pbstrRevision);
+		void GetBasePnPID([MarshalAs(UnmanagedType.BStr)] out string pbstrBasePnPID);
 		/// <summary>
 		/// The native BSTR is converted to a managed string, and the marshaller frees it.
 		/// </summary>
@@ -72,7 +72,7 @@ namespace Interop_IMAPI
 		void GetRecorderProperties(out IntPtr ppPropStg);
 		/// Return Type: void
 		///pPropStg: IPropertyStorage*
-		void SetRecorderProperties(out IntPtr pPropStg);
+		void SetRecorderProperties(IntPtr pPropStg);
 		/// Return Type: void
 		///pulDevStateFlags: ULONG*
 		void GetRecorderState(out uint pulDevStateFlags);

@@ -116,8 +116,13 @@ Public Class ApproverList
     'Page_load.
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' The search control's handler lasts one request, so a postback adds it again.
         If Not Page.IsPostBack Then
             Initialize()
+        ElseIf gbool_is_delegation_on = True Then
+            Me.usrctrlSearchControl.AddEvent("datagridList", AddressOf Page_IndexChanged)
+        Else
+            Me.usrctrlSearchControl.AddEvent("datagridDepartmentMenu", AddressOf Page_IndexChanged)
         End If
 
     End Sub

@@ -107,6 +107,7 @@ Partial Public Class FTPserver
         textUserName.Text = objFTPServer.UserName
         textServerName.Text = objFTPServer.ServerName
         textDefaultDirectory.Text = objFTPServer.Serverdefaultdirectory
+        checkboxConnectionMode.Checked = objFTPServer.ConnectionMode
         ' Only "R" selects Remote. Any other value, including an empty one, shows as Local.
         If objFTPServer.ServerType = "R" Then
             radiobuttonRemote.Checked = True
