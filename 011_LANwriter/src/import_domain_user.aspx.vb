@@ -127,7 +127,7 @@ Public Class import_domain_user
         Catch ex As Exception
             'Internal Error-Please retry after sometimes
             Me.usrctrlErrMsg.Show()
-            Me.usrctrlErrMsg.AddError(If(CStr(ViewState("strErrorMessage")), ex.Message), True)    'Internal Datagrid error, else the failure before the connection
+            Me.usrctrlErrMsg.AddError(If(CStr(ViewState("strErrorMessage")) <> "", CStr(ViewState("strErrorMessage")), ex.Message), True)    'The domain's error, else the failure itself
         End Try
     End Sub
 
