@@ -26,10 +26,10 @@ Public Class CreateDomainUser
         Dim VPServerDomain As String = myEnv(1)
         Dim ServiceAccountUser As String = myEnv(2)
         Dim ServiceAccountPwd As String = myEnv(3)
-        Dim PTServerDomain As String = myEnv(4)
-        Dim PTServerUserName As String = myEnv(5)
-        Dim PTServerUserPwd As String = myEnv(6)
-        Dim UsersFullName As String = myEnv(7)
+        Dim UserName As String = myEnv(4)
+        Dim UserPwd As String = myEnv(5)
+        Dim UserFullName As String = myEnv(6)
+        Dim UserDescription As String = myEnv(7)
         Dim action As String = myEnv(8)
 
         ' The action is matched case-sensitively; any other value falls through to the existence
@@ -58,10 +58,10 @@ Public Class CreateDomainUser
             Dim cdu As DomainUserManager.CreateDomainUser = New DomainUserManager.CreateDomainUser
             Dim rt1 As Integer = cdu.ChekcIFUserExistInWindows( _
                 VPServerDomain, _
-                PTServerDomain, _
-                PTServerUserName, _
-                PTServerUserPwd, _
-                UsersFullName _
+                UserName, _
+                UserPwd, _
+                UserFullName, _
+                UserDescription _
             )
 
             If rt1 = 2 Then
@@ -108,7 +108,7 @@ Public Class CreateDomainUser
 
             Dim cdu As DomainUserManager.CreateDomainUser = New DomainUserManager.CreateDomainUser
             cdu.DeleteUser(VPServerDomain, _
-            PTServerDomain)
+            UserName)
             Try
                 RevertToSelf()
                 imp1 = Nothing
@@ -134,7 +134,7 @@ Public Class CreateDomainUser
 
             Dim cdu As DomainUserManager.CreateDomainUser = New DomainUserManager.CreateDomainUser
             cdu.GetUser(VPServerDomain, _
-            PTServerDomain)
+            UserName)
             Try
                 RevertToSelf()
                 imp1 = Nothing
