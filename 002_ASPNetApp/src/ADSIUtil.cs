@@ -58,7 +58,7 @@ namespace ASPNet_App
 				return "";
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			// The login is escaped so that characters such as * or ( match literally and cannot
 			// change the filter.
@@ -66,7 +66,7 @@ namespace ASPNet_App
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -84,7 +84,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -100,7 +100,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 				search.Dispose();
 			}
 			return "";
@@ -116,13 +116,13 @@ namespace ASPNet_App
 				return "";
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			search.Filter = "(samaccountname="+EscapeFilterValue(strLogin)+")";
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -140,7 +140,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -156,7 +156,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 				search.Dispose();
 			}
 			return "";
@@ -172,13 +172,13 @@ namespace ASPNet_App
 				return "";
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			search.Filter = "(samaccountname="+EscapeFilterValue(strLogin)+")";
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -196,7 +196,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -212,7 +212,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 				search.Dispose();
 			}
 			return "";
@@ -228,13 +228,13 @@ namespace ASPNet_App
 				return "";
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			search.Filter = "(samaccountname="+EscapeFilterValue(strLogin)+")";
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -252,7 +252,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -268,7 +268,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 				search.Dispose();
 			}
 			return "";
@@ -288,13 +288,13 @@ namespace ASPNet_App
 				return xmlDoc;
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			search.Filter = "(samaccountname="+EscapeFilterValue(strLogin)+")";
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -312,7 +312,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -336,7 +336,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 				search.Dispose();
 			}
 			return xmlDoc;
@@ -353,7 +353,7 @@ namespace ASPNet_App
 				return usersArray;
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			// objectClass=User also matches computer accounts, because they derive from the user
 			// class.
@@ -361,7 +361,7 @@ namespace ASPNet_App
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -379,7 +379,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
@@ -403,7 +403,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 			}
 
 			search.Dispose();
@@ -421,13 +421,13 @@ namespace ASPNet_App
 				return groupsArray;
 			}
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = new DirectorySearcher(m_obDirEntry);
 			search.Filter = "(objectClass=Group)";
 
 			try
 			{
-				sersults = search.FindAll();
+				results = search.FindAll();
 			}
 			catch(NotSupportedException e)
 			{
@@ -445,7 +445,7 @@ namespace ASPNet_App
 
 			try
 			{
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIGroup obADSIGroup = new ADSIGroup();
@@ -468,7 +468,7 @@ namespace ASPNet_App
 			}
 			finally
 			{
-				sersults.Dispose();
+				results.Dispose();
 			}
 
 			search.Dispose();
@@ -486,15 +486,15 @@ namespace ASPNet_App
 		{
 			if(m_strRoot.Length==0) return false;
 
-			SearchResultCollection sersults;
+			SearchResultCollection results;
 			DirectorySearcher search = null;
 			try
 			{
 				search = new DirectorySearcher(m_obDirEntry);
 				search.Filter = "(samaccountname="+EscapeFilterValue(strUser)+")";
-				sersults = search.FindAll();
+				results = search.FindAll();
 				
-				foreach(SearchResult result in sersults)
+				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection coll = result.Properties;
 					int nCount = coll.Count;
