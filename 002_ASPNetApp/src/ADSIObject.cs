@@ -104,7 +104,7 @@ namespace ASPNet_App
 		/// </summary>
 		public virtual string InitializeForFullName(ResultPropertyCollection propColl)
 		{
-			string strFName="";
+			string strFullName="";
 			if(propColl==null)
 				return "";
 
@@ -125,7 +125,7 @@ namespace ASPNet_App
 					{
 						if(strProp =="cn")
 						{
-							strFName = val.ToString();
+							strFullName = val.ToString();
 						}
 					}
 				}
@@ -135,14 +135,14 @@ namespace ASPNet_App
 				return "";
 			}
 			
-			return strFName;
+			return strFullName;
 		}
 		/// <summary>
 		/// Same pattern, but it reads "sn".
 		/// </summary>
 		public virtual string InitializeForLName(ResultPropertyCollection propColl)
 		{
-			string strFName="";
+			string strLName="";
 			if(propColl==null)
 				return "";
 
@@ -163,7 +163,7 @@ namespace ASPNet_App
 					{
 						if(strProp =="sn")
 						{
-							strFName = val.ToString();
+							strLName = val.ToString();
 						}
 					}
 				}
@@ -173,7 +173,7 @@ namespace ASPNet_App
 				return "";
 			}
 			
-			return strFName;
+			return strLName;
 		}
 		
 		/// <summary>
