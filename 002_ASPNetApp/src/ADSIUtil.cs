@@ -88,8 +88,7 @@ namespace ASPNet_App
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
-					string strFullName = obADSIUser.InitializeForFullName(propColl);
-					return strFullName;
+					return obADSIUser.InitializeForFullName(propColl);
 				}
 			}
 			catch(Exception e)
@@ -144,8 +143,7 @@ namespace ASPNet_App
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
-					string strMail = obADSIUser.InitializeForEmail(propColl);
-					return strMail;
+					return obADSIUser.InitializeForEmail(propColl);
 				}
 			}
 			catch(Exception e)
@@ -200,8 +198,7 @@ namespace ASPNet_App
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
-					string strLName = obADSIUser.InitializeForLName(propColl);
-					return strLName;
+					return obADSIUser.InitializeForLName(propColl);
 				}
 			}
 			catch(Exception e)
@@ -256,8 +253,7 @@ namespace ASPNet_App
 				{
 					ResultPropertyCollection propColl = result.Properties;
 					ADSIUser obADSIUser = new ADSIUser();
-					string strFName = obADSIUser.InitializeForFName(propColl);
-					return strFName;
+					return obADSIUser.InitializeForFName(propColl);
 				}
 			}
 			catch(Exception e)
