@@ -493,12 +493,9 @@ namespace ASPNet_App
 				foreach(SearchResult result in results)
 				{
 					ResultPropertyCollection coll = result.Properties;
-					int nCount = coll.Count;
 
 					foreach(string strprop in coll.PropertyNames)
 					{
-						string strCount = "    ";
-
 						foreach(object vals in coll[strprop])
 						{
 						}
