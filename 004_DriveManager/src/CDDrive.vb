@@ -27,12 +27,11 @@ Public Class CDDrive
         ' The registry is written only when a CD-ROM was found, so any earlier value is otherwise
         ' left unchanged.
         If alldrives <> "" Then
-            Dim regrun As RegistryKey
-            regrun = Registry.LocalMachine.OpenSubKey("Software", True)
+            Dim software As RegistryKey
+            software = Registry.LocalMachine.OpenSubKey("Software", True)
             Dim lw As RegistryKey
-            lw = regrun.CreateSubKey("LANWriter")
-            Dim drives As RegistryKey
-            drives = lw.CreateSubKey("Drives")
+            lw = software.CreateSubKey("LANWriter")
+            lw.CreateSubKey("Drives")
             lw.SetValue("Drives", alldrives)
         End If
     End Sub
