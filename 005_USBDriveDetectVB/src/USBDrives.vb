@@ -96,17 +96,17 @@ Public Class USBDrives
         Dim oDrive As Scripting.Drive
         ' Create a FileSystemObject object.
         objFSO = New Scripting.FileSystemObject
-        Dim objList As String = ""
+        Dim strRemovableDrives As String = ""
 
         ' Walk the Drives collection.
         For Each oDrive In objFSO.Drives
             ' Drive A is left out as the floppy drive.
             If oDrive.DriveType = Scripting.DriveTypeConst.Removable And Not oDrive.DriveLetter = "A" Then
                 blnFirstItem = True
-                If objList <> "" Then
-                    objList = objList & "|" & oDrive.DriveLetter
+                If strRemovableDrives <> "" Then
+                    strRemovableDrives = strRemovableDrives & "|" & oDrive.DriveLetter
                 Else
-                    objList = oDrive.DriveLetter
+                    strRemovableDrives = oDrive.DriveLetter
                 End If
                 
             Else
@@ -115,7 +115,7 @@ Public Class USBDrives
             blnFirstItem = False
 
         Next
-        Return objList
+        Return strRemovableDrives
     End Function ' GetRemovableDrives
 
 End Class
