@@ -50,16 +50,16 @@ Public Class Form1
 
 	Public Function DeleteSharesBackup(ByVal ServerPath As String)
 
-		Dim t As DirectoryInfo
+		Dim objServerDir As DirectoryInfo
 		Dim arrChildDirs() As DirectoryInfo
 		Dim intX As Integer
 
 
-		t = New DirectoryInfo(ServerPath)
+		objServerDir = New DirectoryInfo(ServerPath)
 		Try
 			'if an exception happens below, it won't be during deletion,
 			'deletion happens on DeleteShare
-			arrChildDirs = t.GetDirectories()
+			arrChildDirs = objServerDir.GetDirectories()
 
 			'only enter this if there are child directories
 			If Not IsNothing(arrChildDirs) Then
@@ -83,7 +83,7 @@ Public Class Form1
 		End Try
 	End Function
 
-	Public Function DeleteShares(ByVal strShareName As String)
+	Public Function DeleteShares(ByVal strFolderPath As String)
 
 		Dim objWMIClass As ManagementClass
 		Dim objWMIObject As ManagementObject
@@ -91,8 +91,8 @@ Public Class Form1
 		Dim enumObjectCollection As ManagementObjectCollection.ManagementObjectEnumerator
 		Dim strComputer As String
 		Dim strNameSpace As String
-		Dim temp() As String
-		Dim temp2 As String
+		Dim arrPathParts() As String
+		Dim strSharePath As String
 
 		Dim blnShareFound As Boolean = False
 		Try
@@ -109,10 +109,10 @@ Public Class Form1
 			Try
 				Do While enumObjectCollection.MoveNext
 					objWMIObject = CType(enumObjectCollection.Current, ManagementObject)
-					temp2 = objWMIObject.Item("path").ToString
-					temp = Split(LCase(temp2) & Path.DirectorySeparatorChar, LCase(strShareName).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)
+					strSharePath = objWMIObject.Item("path").ToString
+					arrPathParts = Split(LCase(strSharePath) & Path.DirectorySeparatorChar, LCase(strFolderPath).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)
 					'check for matching pathname: the folder itself or one under it
-					If UBound(temp) > 0 AndAlso strShareName <> "" Then
+					If UBound(arrPathParts) > 0 AndAlso strFolderPath <> "" Then
 						' This removes only the share. The folder and its files stay.
 						objWMIObject.Delete()
 						blnShareFound = True
