@@ -8,9 +8,7 @@ Public Class getPDC
     Public Shared Sub main()
         Try
             Dim info As WinNTSystemInfo = New WinNTSystemInfo
-            Dim pdc As Object
-            pdc = CType(info, IADsWinNTSystemInfo).PDC
-            System.Console.Write(pdc) 'returns the name of the PDC server
+            System.Console.Write(info.PDC) 'returns the name of the PDC server
         Catch ex As Exception
             ' Any failure prints 1 instead of a controller name.
             System.Console.Write(1)
