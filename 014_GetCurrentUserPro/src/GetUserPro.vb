@@ -6,10 +6,9 @@ Public Class GetUserPro
         ' Index 0 holds the program path, so the directory name is index 1; running with no
         ' argument throws and ends at the Catch.
         parmlist = System.Environment.GetCommandLineArgs
-        Dim w3sit As Object
-        Dim appIdle_Pool As Object
+        Dim appPool As Object
         Dim sk As Microsoft.Win32.RegistryKey
-        Dim appPoolV4 As Object
+        Dim virtualDir As Object
         Dim name As String
 
         Try
@@ -17,12 +16,12 @@ Public Class GetUserPro
             If parmlist(1) <> "" Then
 
                 ' Only site 1 is searched.
-                appPoolV4 = GetObject("IIS://localhost/W3SVC/1/ROOT/" & parmlist(1))
+                virtualDir = GetObject("IIS://localhost/W3SVC/1/ROOT/" & parmlist(1))
 
-                appIdle_Pool = GetObject("IIS://localhost/W3SVC/AppPools/" & _
-                appPoolV4.AppPoolId)
+                appPool = GetObject("IIS://localhost/W3SVC/AppPools/" & _
+                virtualDir.AppPoolId)
 
-                Select Case appIdle_Pool.Get("AppPoolIdentityType")
+                Select Case appPool.Get("AppPoolIdentityType")
 
                     Case 0
                         name = "NT AUTHORITY\SYSTEM"
@@ -33,7 +32,7 @@ Public Class GetUserPro
                     Case 3
                         ' Type 3 is a custom account, whose name is read from the pool's
                         ' WAMUserName.
-                        name = appIdle_Pool.Get("WAMUserName")
+                        name = appPool.Get("WAMUserName")
 
                 End Select
 
