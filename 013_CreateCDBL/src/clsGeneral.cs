@@ -15,7 +15,7 @@ namespace CreateCD_BL
         /// Static, so one error flag is shared by the whole process; a caller must clear it before
         /// an operation to read a fresh result.
         /// </summary>
-        private static bool AerrorMessage = false;
+        private static bool AsqlError = false;
         #endregion
 
         #region Public Properties
@@ -27,11 +27,11 @@ namespace CreateCD_BL
         {
             get
             {
-                return AerrorMessage;
+                return AsqlError;
             }
             set
             {
-                AerrorMessage = value;
+                AsqlError = value;
             }
         }
         #endregion
