@@ -49,7 +49,7 @@ Public MustInherit Class clsBurner
     ''' Defines the Volume ID of the written media
     ''' </summary>
     ''' <remarks></remarks>
-    Dim VolumeID1 As String
+    Dim VolumeID As String
 
 
     ''' <summary>
@@ -74,7 +74,7 @@ Public MustInherit Class clsBurner
     ''' Defines weather to be finalize the disk or not
     ''' </summary>
     ''' <remarks></remarks>
-    Dim Finalize As String
+    Dim FinalizeDisc As String
 
     ''' <summary>
     ''' Defines the previous session
