@@ -19,44 +19,42 @@ namespace Interop_IMAPI
             IDiscMaster master = null;
             IDiscRecorder recorder = null;
             IEnumDiscRecorders recorders = null;
-            uint bufferSize;
+            uint fetched;
 
-            DiscMaster ms = new DiscMaster();
-            master = ms as IDiscMaster;
+            master = new DiscMaster() as IDiscMaster;
             master.Open();
             master.EnumDiscRecorders(out recorders);
 
             long recorderType = 0;
             string path = "";
-            int bytes = 0;
-            string newDeviceName = "";
+            int length = 0;
+            string deviceName = "";
             string writableDrives = "";
 
             // Next returns S_FALSE (1) once no recorder is left, so the loop stops then; any other
             // HRESULT, including failures, keeps it going.
-            while (recorders.Next(1, out recorder, out bufferSize) != 1)
+            while (recorders.Next(1, out recorder, out fetched) != 1)
             {
                 
                 recorder.GetRecorderType(out recorderType);
                 recorder.GetPath(out path);
                 
                 string drive = "";
-                string tmpDeviceName = path;
                 // Maps the recorder's device path back to a drive letter by asking each logical
                 // drive for its DOS device target and comparing.
                 foreach (String s in System.IO.Directory.GetLogicalDrives())
                 {
                     // Drops the trailing backslash, so "D:\" becomes "D:", the form QueryDosDevice
                     // expects.
-                    newDeviceName = s.Substring(0, s.Length - 1);
-                    string deviceName = new string('\0', 260);
+                    deviceName = s.Substring(0, s.Length - 1);
+                    string targetPath = new string('\0', 260);
                     // Returns the characters stored, counting the terminating null and the extra
                     // null that ends the list; zero on failure, which makes the Substring below
                     // throw.
-                    bytes = QueryDosDevice(newDeviceName, deviceName, 260);
+                    length = QueryDosDevice(deviceName, targetPath, 260);
                     // Cuts the two trailing nulls so only the first target path is compared.
-                    deviceName = deviceName.Substring(0,bytes-2);
-                    if (deviceName.Equals(tmpDeviceName))
+                    targetPath = targetPath.Substring(0,length-2);
+                    if (targetPath.Equals(path))
                     {
                         drive = s;
                         break;
@@ -75,7 +73,7 @@ namespace Interop_IMAPI
             // Needs write access to HKLM\Software, so the process must run elevated.
             Microsoft.Win32.RegistryKey key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software",true);
             Microsoft.Win32.RegistryKey subKey = key.CreateSubKey("LANWriter");
-            Microsoft.Win32.RegistryKey subKey1 = subKey.CreateSubKey("Drives");
+            subKey.CreateSubKey("Drives");
             // Writes an empty string when no recorder is writable.
             subKey.SetValue("Drives", writableDrives); 
         }
