@@ -79,12 +79,12 @@ Partial Public Class FTPserver
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not IsPostBack AndAlso Request.QueryString("FTPServerID") <> "" Then
             objFTPServer.LoadFTPServer(CLng(Request.QueryString("FTPServerID")))
-            PopulateDataofFTP_Classto_Controls()
+            PopulateControlsFromFTPClass()
         End If
     End Sub
 
     Private Sub buttonSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonSave.Click
-        PopulateHashTableData_to_FTP_class()
+        PopulateFTPClassFromControls()
         If Request.QueryString("FTPServerID") = "" Then
             SaveFTPServer()
         Else
@@ -98,7 +98,7 @@ Partial Public Class FTPserver
     ''' <summary>
     ''' Fills the form from the loaded server entry.
     ''' </summary>
-    Private Sub PopulateDataofFTP_Classto_Controls()
+    Private Sub PopulateControlsFromFTPClass()
         textDisplayName.Text = objFTPServer.Serverdisplayname
         textDescription.Text = objFTPServer.Description
         ' Setting SelectedValue throws if the owner ID is not one of the list items, so the users
@@ -120,7 +120,7 @@ Partial Public Class FTPserver
     ''' Copies the form back into the entry before a save or an update. Every text value is trimmed,
     ''' the password included, so leading and trailing spaces are never stored.
     ''' </summary>
-    Private Sub PopulateHashTableData_to_FTP_class()
+    Private Sub PopulateFTPClassFromControls()
         objFTPServer.Serverdisplayname = Trim(textDisplayName.Text)
         objFTPServer.Description = Trim(textDescription.Text)
         objFTPServer.OwnerSecurityID = Trim(dropdownlistUsers.SelectedValue())
