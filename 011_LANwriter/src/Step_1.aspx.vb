@@ -100,7 +100,7 @@ Public Class Step_1
             ' routed to usrctrlErrMsg.
             If strDirectory.CompareTo("") <> 0 Then
 
-                Me.strForm.Append("window.status ='Collecting File Statistics for:" & strDirectory & " ';")
+                Me.pageLoadScript.Append("window.status ='Collecting File Statistics for:" & strDirectory & " ';")
             End If
         End If
 
@@ -277,16 +277,16 @@ Public Class Step_1
                 Me.textboxDescription.Attributes.Add("onkeypress", "fnenterCheck(); ")
 
 
-                Me.strForm.Append("window.status='';")
+                Me.pageLoadScript.Append("window.status='';")
                 ' The same free-space string feeds both the visible span and the hidden field.
-                ' strForm's script is appended last, so its "Collecting..." status is followed in
+                ' pageLoadScript is appended last, so its "Collecting..." status is followed in
                 ' the same call by the window.status reset.
                 Me.literalJavaScript.Text = "<script type='text/javascript' language='javascript'>" & _
                 "function pageLoad() { " & _
                     "javascript:document.Form.textboxProjectName.focus(); " & _
                    "document.getElementById('spanCurrentFreeSpace').innerHTML = '" & strFreeSpace & "';" & _
                    "document.Form.hiddenCurrentFileSize.value = '" & strFreeSpace & "';" & _
-                    Me.strForm.ToString & _
+                    Me.pageLoadScript.ToString & _
                 "}" & _
                 "</script>"
 
@@ -442,7 +442,7 @@ Public Class Step_1
     ''' <summary>
     ''' Collects client script during Page_Load.
     ''' </summary>
-    Private strForm As New StringBuilder
+    Private pageLoadScript As New StringBuilder
     Private FileTransfer As Object
 
 
