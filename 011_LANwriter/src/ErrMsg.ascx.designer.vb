@@ -11,7 +11,7 @@ Public MustInherit Class ErrMsg
     Protected WithEvents trControls As System.Web.UI.HtmlControls.HtmlTableRow
 
     Public Shared strHeigthForControl As System.Web.UI.WebControls.Unit
-    Private intCounter As Integer
-    Private blnFlag As Boolean
+    Private intErrorCount As Integer
+    Private blnShowAlert As Boolean
     Private workerThread As System.Threading.Thread
 End Class

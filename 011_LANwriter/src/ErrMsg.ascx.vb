@@ -9,16 +9,16 @@ Partial Class ErrMsg
     End Sub
 
     Public Sub AddError(ByVal message As String)
-        If intCounter > 0 Then
+        If intErrorCount > 0 Then
             Me.labelError.Text &= "<br />"
         End If
         Me.labelError.Text &= message
-        intCounter += 1
+        intErrorCount += 1
     End Sub
 
-    Public Sub AddError(ByVal message As String, ByVal flag As Boolean)
-        blnFlag = blnFlag Or flag
-        Me.imageAlert.Visible = blnFlag
+    Public Sub AddError(ByVal message As String, ByVal showAlert As Boolean)
+        blnShowAlert = blnShowAlert Or showAlert
+        Me.imageAlert.Visible = blnShowAlert
         AddError(message)
     End Sub
 
