@@ -74,16 +74,16 @@ Public MustInherit Class DataGridPager
 
 
     'Property that has to be set to bind the Datagrid to the Pager Custom Control
-    Dim dataGridNew As System.Web.UI.WebControls.DataGrid
+    Dim _grid As System.Web.UI.WebControls.DataGrid
     ''' <summary>
     ''' Holds only a reference; setting it changes nothing on the grid itself.
     ''' </summary>
     Public Property Grid() As System.Web.UI.WebControls.DataGrid
         Get
-            Return dataGridNew
+            Return _grid
         End Get
         Set(Value As System.Web.UI.WebControls.DataGrid)
-            dataGridNew = Value
+            _grid = Value
         End Set
     End Property
 
@@ -98,15 +98,15 @@ Public MustInherit Class DataGridPager
         End Get
     End Property
 
-    Private outerCount As Integer
+    Private _totalRecords As Integer
     Private outerPageSize As Integer
     Public Property TotalRecords() As Integer
         Get
-            Return outerCount
+            Return _totalRecords
         End Get
         Set(Value As Integer)
             ' Stored as given, with no range check.
-            outerCount = Value
+            _totalRecords = Value
         End Set
     End Property
     Public ReadOnly Property StartRecord() As Integer
@@ -120,17 +120,17 @@ Public MustInherit Class DataGridPager
             Return _tempEndRecord
         End Get
     End Property
-    Private currentPageNew As Integer
+    Private _currentPage As Integer
 
     Public Property CurrentPage() As Integer
         Get
-            Return currentPageNew
+            Return _currentPage
 
         End Get
         Set(Value As Integer)
             ' Both fields receive the same value, and the second decides whether tempPageSize
             ' accepts a new size.
-            currentPageNew = Value
+            _currentPage = Value
             _tempCurrentPage = Value
 
         End Set
