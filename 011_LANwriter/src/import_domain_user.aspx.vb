@@ -47,14 +47,9 @@ Public Class import_domain_user
 
         ' Declaration Part 
         Dim strErrorMessage As String
-        Dim strMsgiter As System.Collections.IEnumerator
+        Dim enumeratorErrorMessages As System.Collections.IEnumerator
         Dim arraylistErrorMessages As ArrayList
         Dim bolIsImportedUser As Boolean = Nothing
-        Dim bolIsBackWithoutImport As Boolean = Nothing
-        Dim alProvisionFolder As ArrayList
-        Dim strUserName As String
-        Dim strSource As String
-        Dim strDestination As String
 
         Try
 
@@ -76,12 +71,12 @@ Public Class import_domain_user
                 If Not Session("ErrorMessages") Is Nothing Then
                     arraylistErrorMessages = CType(Session("ErrorMessages"), ArrayList)
 
-                    strMsgiter = arraylistErrorMessages.GetEnumerator()
+                    enumeratorErrorMessages = arraylistErrorMessages.GetEnumerator()
 
                     Me.usrctrlErrMsg.Show()
 
-                    While strMsgiter.MoveNext()
-                        strErrorMessage = CType(strMsgiter.Current, String)
+                    While enumeratorErrorMessages.MoveNext()
+                        strErrorMessage = CType(enumeratorErrorMessages.Current, String)
                         Me.usrctrlErrMsg.AddError(strErrorMessage)
                     End While
                     Session("ErrorMessages") = Nothing
