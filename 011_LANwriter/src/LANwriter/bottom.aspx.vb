@@ -14,9 +14,9 @@ Public Class bottom
         'Write the code for bottom of every page here
         If ConfigurationSettings.AppSettings("ShowCustomerName") = "true" Then
 
-            Me.labelCompanyName.Text = CStr(SoftRuleReader.GetCustomerName(Me))
+            Me.labelCompanyName.Text = SoftRuleReader.GetCustomerName(Me)
         End If
-        Me.labelTitle.Text = CStr(SoftRuleReader.GetSoftwareVersionRelease(Me))
+        Me.labelTitle.Text = SoftRuleReader.GetSoftwareVersionRelease(Me)
 
     End Sub
 
